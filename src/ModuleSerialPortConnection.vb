@@ -22,7 +22,7 @@ Module ModuleSerialPortConnection
 
     Public Function SP_Read()
         Dim Readstr As String = ""
-        Readstr = SP.ReadExisting()
+        If SP.BytesToRead > 0 Then Readstr = SP.ReadExisting()
         Return Readstr
     End Function
 
