@@ -241,6 +241,8 @@ Public Class FormConnection
     End Sub
 
     Private Sub ButtonClose_Click(sender As Object, e As EventArgs) Handles ButtonClose.Click
+        TimerCheckSerial.Stop()
+        My.Settings.ConnectionStatus = 0
         Serial_Closed()
     End Sub
 
