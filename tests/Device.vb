@@ -79,6 +79,8 @@ Public Class Device
         ModuleSerialPortConnection.SP_Close()
         Socat.Kill()
         Socat.WaitForExit()
+        ' Killed, socat leaves its link behind, and the program would list it.
+        IO.File.Delete(Port)
         If Failure IsNot Nothing Then Throw Failure
     End Sub
 End Class
