@@ -68,13 +68,16 @@ Public Class FormPreview
                 ' False overwrites an existing file instead of appending.
                 SaveStream = My.Computer.FileSystem.OpenTextFileWriter(File, False)
 
-                Buffer = SP_ReadLine()
-                While Buffer <> ""
-                    Dim Data As String = Dataparser(False, Buffer)
-                    SaveStream.Write(Data)
+                Try
                     Buffer = SP_ReadLine()
-                End While
-                SaveStream.Close()
+                    While Buffer <> ""
+                        Dim Data As String = Dataparser(False, Buffer)
+                        SaveStream.Write(Data)
+                        Buffer = SP_ReadLine()
+                    End While
+                Finally
+                    SaveStream.Close()
+                End Try
 
             End If
         End If
