@@ -50,10 +50,8 @@ Module ModuleSerialPortConnection
         Dim StartDate As String = "01/01/1980 00:00:00"
         Dim MyTime As System.DateTime
         Dim MyTime_String As String = ""
-        Dim RacetecFormat As String
         ' "01/01/1980" reads the same whichever day/month order the culture uses.
         MyTime = Convert.ToDateTime(StartDate)
-        RacetecFormat = MyTime.ToString("YYYY-MM-DD HH:MM:SS.000")
 
 
         MyTime = MyTime.AddSeconds(value)
