@@ -84,7 +84,7 @@ Public Class FormPreview
     End Sub
 
     Private Sub ButtonDelete_Click(sender As Object, e As EventArgs) Handles ButtonDelete.Click
-        Dim response As String = MsgBox("WARNING: Will delete all records on flash", vbYesNo, "Warning")
+        Dim response As MsgBoxResult = MsgBox("WARNING: Will delete all records on flash", vbYesNo, "Warning")
         If response = vbYes Then
             SP_Write("$")
         End If
