@@ -1,5 +1,3 @@
-Imports System.CodeDom
-Imports System.Security.Policy
 Imports System.Text
 
 Public Class FormConnection
@@ -46,12 +44,10 @@ Public Class FormConnection
         Dim portList() As String
         portList = System.IO.Ports.SerialPort.GetPortNames()
         ComboBoxPort.Items.AddRange(portList)
-        Dim ListLength = ComboBoxPort.Items.Count
-        ' ListLength is always 0 here. Selecting index 0 throws on an empty list, and the catch
-        ' turns that into the "no port" message.
-        ListLength = ListLength - ListLength
+        ' Selecting index 0 throws on an empty list, and the catch turns that into the "no port"
+        ' message.
         Try
-            ComboBoxPort.SelectedIndex = ListLength
+            ComboBoxPort.SelectedIndex = 0
         Catch ex As Exception
             MsgBox("Com port not detected", vbOKOnly + vbCritical, "Error Message")
             ComboBoxPort.Text = ""
@@ -208,7 +204,7 @@ Public Class FormConnection
         COMMAND.Append("#"c)
         COMMAND.Append(TextBoxDeviceName.Text)
         Dim buzzer As Integer
-        If CheckBoxBuzzer.Checked = True Then buzzer = "1" Else buzzer = "0"
+        If CheckBoxBuzzer.Checked = True Then buzzer = 1 Else buzzer = 0
         COMMAND.Append("," & buzzer)
         ' Gate, RSSI and timezone come from the labels, which every scroll and poll keeps equal to
         ' the track bar values.
@@ -221,7 +217,7 @@ Public Class FormConnection
         COMMAND.Append("," & TextBoxIP4.Text)
         COMMAND.Append("," & TextBoxRemotePort.Text)
         COMMAND.Append("," & TextBoxAPN.Text & ",")
-        ModuleSerialPortConnection.SP_Write((COMMAND.ToString))
+        ModuleSerialPortConnection.SP_Write(COMMAND.ToString)
     End Sub
 
     Private Sub CheckBoxBuzzer_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxBuzzer.CheckedChanged
